@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" Inherits="LabResult_ReagentStockNotification" CodeFile="~/LabResult/ReagentStockNotification.aspx.vb" %>
+<%@ Page Language="VB" AutoEventWireup="false" Inherits="LabResult_ReagentStockNotification" CodeBehind="~/LabResult/ReagentStockNotification.aspx.vb" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 <html xmlns="http://www.w3.org/1999/xhtml">
@@ -30,7 +30,7 @@
     <form id="form1" runat="server">
     <asp:ScriptManager ID="ScriptManager1" runat="server">
     </asp:ScriptManager>
-    <asp:UpdatePanel ID="UpdatePanel2" runat="server" Style="width: 100%;">
+    <asp:UpdatePanel ID="UpdatePanel2" runat="server">
         <ContentTemplate>
             <div id="SummaryDiv" class="LGBorder" style="width: 100%; box-sizing: border-box;
                 padding: 3px; overflow: auto; height: auto; margin-top: 35px;">
@@ -71,7 +71,7 @@
                                 <select id="selStockType" runat="server" style="width: 80px;">
                                     <option value="S">Stock</option>
                                     <option value="Z">Nil Stock</option>
-                                    <option value="Z">All</option>
+                                    <option value="A">All</option>
                                 </select>
                                 
                             </td>
