@@ -16,7 +16,7 @@ Public Module Site
         End Using
     End Sub
 
-    ' A category of the prefix's own with items in it, and their stock (qty, loose) at the outlet.
+    ' An item in the prefix's own category, with its stock (qty, loose) at the outlet.
     Public Sub AddStock(ByVal prefix As String, ByVal outlet As String, ByVal name As String, ByVal qty As Decimal, ByVal loose As Decimal)
         Execute("INSERT IGNORE INTO Outlet VALUES (@p0, @p0)", outlet)
         Execute("INSERT IGNORE INTO ItemCategory VALUES (@p0, @p1)", prefix, prefix & " Reagents")
